@@ -1,0 +1,24 @@
+Public Class Log
+
+    Public Sub New()
+
+    End Sub
+
+    Public Shared Sub Debug(ByVal msg As String, ByVal EventType As EventLogEntryType)
+        If EventType = EventLogEntryType.Warning Then
+            WriteToEventLog(msg, EventLogEntryType.Warning)
+            Exit Sub
+        End If
+        If EventType = EventLogEntryType.Error Then
+            WriteToEventLog(msg, EventLogEntryType.Error)
+            Exit Sub
+        End If
+        WriteToEventLog(msg, EventLogEntryType.Information)
+        Exit Sub
+    End Sub
+
+    Public Shared Sub [Error](ByVal msg As String)
+        modEventLog.WriteToEventLogError(msg)
+        Exit Sub
+    End Sub
+End Class
