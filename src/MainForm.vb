@@ -143,9 +143,9 @@ Public Class MainForm
         DeleteFilesByType(PathForOpen, "*.rtf")
         DeleteFilesByType(PathForOpen, "*.txt")
         ' Welche Datei ist neuer
-        If System.IO.File.Exists(IO.Path.Combine(PathForOpen, "galveno-sign.exe")) Then
+        If System.IO.File.Exists(IO.Path.Combine(PathForOpen, "CI-Sign.exe")) Then
             NeedDownload = False
-            Dim CiSignFileVersion As FileVersionInfo = FileVersionInfo.GetVersionInfo(IO.Path.Combine(PathForOpen, "galveno-sign.exe"))
+            Dim CiSignFileVersion As FileVersionInfo = FileVersionInfo.GetVersionInfo(IO.Path.Combine(PathForOpen, "CI-Sign.exe"))
             If Not String.IsNullOrEmpty(newFileVersion) Then
                 If Not CiSignFileVersion.FileVersion = newFileVersion Then ' externe vorhanden
                     NeedDownload = True
@@ -187,9 +187,9 @@ Public Class MainForm
     End Sub
 
     Private Sub StartExeAndTimer()
-        If System.IO.File.Exists(IO.Path.Combine(PathForOpen, "galveno-sign.exe")) Then
+        If System.IO.File.Exists(IO.Path.Combine(PathForOpen, "CI-Sign.exe")) Then
             Dim p As Process = New Process()
-            p.StartInfo.FileName = IO.Path.Combine(PathForOpen, "galveno-sign.exe")
+            p.StartInfo.FileName = IO.Path.Combine(PathForOpen, "CI-Sign.exe")
             p.StartInfo.Arguments = "/config"
             p.Start()
             Me.WindowState = FormWindowState.Minimized
@@ -305,20 +305,20 @@ Public Class MainForm
 
         'Copy every file of the path
         For i = 0 To sFiles.Length - 1
-            If Not sFiles(i).ToLower.EndsWith("\thumbs.db") AndAlso Not sFiles(i).ToLower.EndsWith("\galveno-sign-cloud-config.exe") AndAlso Not sFiles(i).ToLower.EndsWith("\galveno-sign-cloud-config.exe.config") AndAlso Not sFiles(i).ToLower.EndsWith("\version-galveno-sign-cloud-config.txt") AndAlso Not sFiles(i).ToLower.EndsWith("\version7.txt") AndAlso Not sFiles(i).ToLower.EndsWith("__cloudfilelist.txt") Then
-                If OverWrite AndAlso System.IO.File.Exists(NewPath & "\" & sFiles(i).ToString.Split("\")(sFiles(i).ToString.Split("\").Length - 1)) Then
+            If Not sFiles(i).ToLower.EndsWith(IO.Path.DirectorySeparatorChar & "thumbs.db") AndAlso Not sFiles(i).ToLower.EndsWith(IO.Path.DirectorySeparatorChar & "galveno-sign-cloud-config.exe") AndAlso Not sFiles(i).ToLower.EndsWith(IO.Path.DirectorySeparatorChar & "galveno-sign-cloud-config.exe.config") AndAlso Not sFiles(i).ToLower.EndsWith(IO.Path.DirectorySeparatorChar & "version-galveno-sign-cloud-config.txt") AndAlso Not sFiles(i).ToLower.EndsWith(IO.Path.DirectorySeparatorChar & "version7.txt") AndAlso Not sFiles(i).ToLower.EndsWith("__cloudfilelist.txt") Then
+                If OverWrite AndAlso System.IO.File.Exists(NewPath & "\" & IO.Path.GetFileName(sFiles(i))) Then
                     Try
-                        System.IO.File.Delete(NewPath & "\" & sFiles(i).ToString.Split("\")(sFiles(i).ToString.Split("\").Length - 1))
+                        System.IO.File.Delete(NewPath & "\" & IO.Path.GetFileName(sFiles(i)))
                     Catch ex As Exception
-                        System.IO.File.SetAttributes(NewPath & "\" & sFiles(i).ToString.Split("\")(sFiles(i).ToString.Split("\").Length - 1), IO.FileAttributes.Normal)
-                        System.IO.File.Delete(NewPath & "\" & sFiles(i).ToString.Split("\")(sFiles(i).ToString.Split("\").Length - 1))
+                        System.IO.File.SetAttributes(NewPath & "\" & IO.Path.GetFileName(sFiles(i)), IO.FileAttributes.Normal)
+                        System.IO.File.Delete(NewPath & "\" & IO.Path.GetFileName(sFiles(i)))
                     End Try
                 End If
                 Try
-                    System.IO.File.Copy(sFiles(i).ToString, NewPath & "\" & sFiles(i).ToString.Split("\")(sFiles(i).ToString.Split("\").Length - 1))
+                    System.IO.File.Copy(sFiles(i).ToString, NewPath & "\" & IO.Path.GetFileName(sFiles(i)))
                 Catch ex As Exception
-                    System.IO.File.SetAttributes(NewPath & "\" & sFiles(i).ToString.Split("\")(sFiles(i).ToString.Split("\").Length - 1), IO.FileAttributes.Normal)
-                    System.IO.File.Copy(sFiles(i).ToString, NewPath & "\" & sFiles(i).ToString.Split("\")(sFiles(i).ToString.Split("\").Length - 1))
+                    System.IO.File.SetAttributes(NewPath & "\" & IO.Path.GetFileName(sFiles(i)), IO.FileAttributes.Normal)
+                    System.IO.File.Copy(sFiles(i).ToString, NewPath & "\" & IO.Path.GetFileName(sFiles(i)))
                 End Try
             End If
         Next
@@ -326,8 +326,8 @@ Public Class MainForm
         'Copy every Subfolder of the path if they not start with
         For i = 0 To sFolders.Length - 1
             If Not sFolders(i) = NewPath Then
-                If String.IsNullOrEmpty(sIgnoreSubFolderStartsWith) OrElse Not sFolders(i).Substring(sFolders(i).LastIndexOf("\") + 1).ToLower.StartsWith(sIgnoreSubFolderStartsWith) Then
-                    CopyFolder(sFolders(i), NewPath & "\" & sFolders(i).ToString.Split("\")(sFolders(i).ToString.Split("\").Length - 1), sIgnoreSubFolderStartsWith, OverWrite)
+                If String.IsNullOrEmpty(sIgnoreSubFolderStartsWith) OrElse Not IO.Path.GetFileName(sFolders(i)).ToLower.StartsWith(sIgnoreSubFolderStartsWith) Then
+                    CopyFolder(sFolders(i), NewPath & "\" & IO.Path.GetFileName(sFolders(i)), sIgnoreSubFolderStartsWith, OverWrite)
                 End If
             End If
         Next

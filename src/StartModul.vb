@@ -22,7 +22,7 @@ Module StartModul
 		PathForOpen = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "ci-sign")
 		PathForOpen = System.IO.Path.Combine(PathForOpen, "__config")
 
-		Dim sFullExe As String = System.IO.Path.Combine(PathForOpen, "ci-sign-cloud-config.exe")
+		Dim sFullExe As String = System.IO.Path.Combine(PathForOpen, "galveno-sign-cloud-config.exe")
 		Dim bExeExist As Boolean = System.IO.File.Exists(sFullExe)
 
 		If bExeExist Then
@@ -38,7 +38,7 @@ Module StartModul
 		mySplash = New frmSplash : mySplash.Show() : Application.DoEvents() : Delay(1)
 
 		Try
-			Dim sFullExeConfig As String = System.IO.Path.Combine(PathForOpen, "ci-sign-cloud-config.exe.config")
+			Dim sFullExeConfig As String = System.IO.Path.Combine(PathForOpen, "galveno-sign-cloud-config.exe.config")
 			Dim bExeConfigExist As Boolean = System.IO.File.Exists(sFullExeConfig)
 
 			' The config is written only when missing, so an existing one is kept. A write error
@@ -58,7 +58,7 @@ Module StartModul
 		End If
 
 		Try
-			Dim sFileVersionName As String = "Version-ci-sign-cloud-config.txt"
+			Dim sFileVersionName As String = "Version-galveno-sign-cloud-config.txt"
 			Dim url As New Uri("https://downloads.example/base/ci-sign/" + sFileVersionName)
 
 			WebClient1.Proxy = System.Net.WebRequest.GetSystemWebProxy()
@@ -79,7 +79,7 @@ Module StartModul
 
 			Dim bIsNewVersion As Boolean = False
 
-			Dim AssemblyInfo As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(IO.Path.Combine(Application.StartupPath, "ci-sign-cloud-config.exe"))
+			Dim AssemblyInfo As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(IO.Path.Combine(Application.StartupPath, "galveno-sign-cloud-config.exe"))
 			If Not String.IsNullOrEmpty(sNewVersion) Then
 				' Any difference in the text counts as a new version, whether the server's version
 				' is higher or lower and including surrounding whitespace.

@@ -320,7 +320,7 @@ Public Class WebRequestPage
         If String.IsNullOrEmpty(WebCode) Then Return False
         Try
             Dim sFile As Byte() = File.ReadAllBytes(sDocument)
-            If sDocument.ToLower.EndsWith("galveno-sign.xml") Then
+            If sDocument.ToLower.EndsWith("ci-sign.xml") Then
                 sDocument = "replacements2018.xml"
             End If
             If sDocument.ToLower.EndsWith("rules.xml") Then

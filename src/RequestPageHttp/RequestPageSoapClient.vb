@@ -19,7 +19,7 @@ Namespace RequestPageHttp
 		''' <summary>
 		''' Uses the single endpoint configured for RequestPageSoap in the application config. With
 		''' no such endpoint, or with several, construction throws. StartModul writes
-		''' ci-sign-cloud-config.exe.config into the install folder only when that file is missing.
+		''' galveno-sign-cloud-config.exe.config into the install folder only when that file is missing.
 		''' </summary>
 		Public Sub New()
 			MyBase.New
