@@ -1,18 +1,8 @@
 ''' <summary>MainForm's jobs against the stand-ins: the portal, the download server, CI-Sign.exe and autoupdate.exe.</summary>
 Public Class ConfigurationTests
-    ''' <summary>An install folder at the place StartModul.Main computes, so copies started from it stay there.</summary>
-    Private Shared Function NewInstall() As String
-        Dim sHome = Path.Combine(Path.GetTempPath(), "cisign-home-" & Guid.NewGuid().ToString("N"))
-        Environment.SetEnvironmentVariable("XDG_DATA_HOME", sHome)
-        PathForOpen = Path.Combine(sHome, "ci-sign", "__config")
-        Directory.CreateDirectory(PathForOpen)
-        mySettings = Nothing
-        Return PathForOpen
-    End Function
-
     <Fact>
     Sub PortalCopyIsShownBesideTheLocalOneAndDiffersInOrange()
-        Dim sInstall = NewInstall()
+        Dim sInstall = NewInstallFolder()
         Dim sUpload = Path.Combine(sInstall, "upload")
         Directory.CreateDirectory(sUpload)
         WriteLocalSettings(Path.Combine(sUpload, "CI-Sign.xml"), "portal-" & Guid.NewGuid().ToString("N"), True, "WC-9B2E-2002", "2002")
@@ -33,7 +23,7 @@ Public Class ConfigurationTests
 
     <Fact>
     Sub DeployCopiesTheThreeFilesAndUploadsTheConfiguration()
-        Dim sInstall = NewInstall()
+        Dim sInstall = NewInstallFolder()
         Dim sTarget = Path.Combine(Path.GetDirectoryName(sInstall), "netlogon")
         Directory.CreateDirectory(Path.Combine(sTarget, "old"))
         File.WriteAllText(Path.Combine(sTarget, "old.txt"), "old")
@@ -56,7 +46,7 @@ Public Class ConfigurationTests
 
     <Fact>
     Sub DeployOfAnUnverifiedConfigurationIsNotUploaded()
-        Dim sInstall = NewInstall()
+        Dim sInstall = NewInstallFolder()
         WriteLocalSettings(Path.Combine(sInstall, "CI-Sign.xml"), "unverified", False)
         Using f = ShowMainForm()
             f.pnlDeploy.Visible = True
@@ -68,7 +58,7 @@ Public Class ConfigurationTests
 
     <Fact>
     Sub CreateConfigurationDownloadsRunsCISignAndHandsOver()
-        Dim sInstall = NewInstall()
+        Dim sInstall = NewInstallFolder()
         Dim f = ShowMainForm()
         f.bnConnectNew.PerformClick()
         Assert.True(File.Exists(Path.Combine(sInstall, "CI-Sign.exe")))
@@ -78,18 +68,12 @@ Public Class ConfigurationTests
         Assert.EndsWith(" - " & CustomerId, f.lblHeaderEdit.Text)
         Assert.True(f.pnlEdit.Visible)
         Assert.True(f.IsDisposed)
-        Dim iStarted As Integer = 0
-        For i = 1 To 50
-            Threading.Thread.Sleep(200)
-            iStarted = KillStartedCopies(sInstall)
-            If iStarted > 0 Then Exit For
-        Next
-        Assert.Equal(1, iStarted)
+        Assert.Equal(1, EndStartedCopies(sInstall))
     End Sub
 
     <Fact>
     Sub EditConfigurationRunsTheInstalledCISignWithoutDownloadingItAgain()
-        Dim sInstall = NewInstall()
+        Dim sInstall = NewInstallFolder()
         Dim sCISign = Path.Combine(sInstall, "CI-Sign.exe")
         File.Copy(Path.Combine(DownloadFolder(), "galveno-sign", "CI-Sign.exe"), sCISign)
         File.Copy(Path.Combine(DownloadFolder(), "galveno-sign", "CI-Sign.exe.config"), sCISign & ".config")
@@ -105,7 +89,7 @@ Public Class ConfigurationTests
 
     <Fact>
     Sub UpdateDownloadsTheNewProgramAndHandsItToAutoupdate()
-        Dim sInstall = NewInstall()
+        Dim sInstall = NewInstallFolder()
         Dim sServed = Path.Combine(DownloadFolder(), "galveno-sign", "galveno-sign-cloud-config.exe")
         File.WriteAllText(Path.Combine(sInstall, "galveno-sign-cloud-config.exe"), "old program")
         Dim f = ShowMainForm("9.9.9.9")
@@ -113,13 +97,7 @@ Public Class ConfigurationTests
         Assert.True(f.IsDisposed)
         Assert.True(File.Exists(Path.Combine(sInstall, "autoupdate.exe.config")))
         Assert.Equal(File.ReadAllBytes(sServed), File.ReadAllBytes(Path.Combine(sInstall, "Update-tmp", "galveno-sign-cloud-config.exe")))
-        Dim iStarted As Integer = 0
-        For i = 1 To 50
-            Threading.Thread.Sleep(200)
-            iStarted = KillStartedCopies(sInstall)
-            If iStarted > 0 Then Exit For
-        Next
-        Assert.Equal(1, iStarted)
+        Assert.Equal(1, EndStartedCopies(sInstall))
         Assert.Equal(File.ReadAllBytes(sServed), File.ReadAllBytes(Path.Combine(sInstall, "galveno-sign-cloud-config.exe")))
     End Sub
 End Class

@@ -2,13 +2,17 @@
 
 ''' <summary>Runs the program's forms as a user would: shows them, answers its message boxes, finds its windows.</summary>
 Module Helpers
-    ''' <summary>A fresh install folder (modBase.PathForOpen) under the temp folder.</summary>
+    ''' <summary>
+    ''' A fresh install folder (modBase.PathForOpen), where StartModul.Main finds it too: LocalApplicationData
+    ''' points at a new temp folder, so copies of the program started from there use it as well.
+    ''' </summary>
     Function NewInstallFolder() As String
-        Dim sPath As String = Path.Combine(Path.GetTempPath(), "cisign-test-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(sPath)
-        PathForOpen = sPath
+        Dim sHome = Path.Combine(Path.GetTempPath(), "cisign-home-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", sHome)
+        PathForOpen = Path.Combine(sHome, "ci-sign", "__config")
+        Directory.CreateDirectory(PathForOpen)
         mySettings = Nothing
-        Return sPath
+        Return PathForOpen
     End Function
 
     ''' <summary>The sample customer of the portal stand-in (stubs/portal/data.xml).</summary>
@@ -34,22 +38,29 @@ Module Helpers
         End Using
     End Sub
 
-    ''' <summary>Ends the copies of the program that a job started from the given folder (not autoupdate); returns how many there were.</summary>
-    Function KillStartedCopies(ByVal sFolder As String) As Integer
-        Dim iCount As Integer = 0
-        For Each sProc In Directory.GetDirectories("/proc")
-            Dim iPid As Integer
-            If Not Integer.TryParse(Path.GetFileName(sProc), iPid) OrElse iPid = Process.GetCurrentProcess().Id Then Continue For
-            Try
-                Dim sCmd = File.ReadAllText(Path.Combine(sProc, "cmdline"))
-                If sCmd.Contains(sFolder) AndAlso sCmd.Contains("galveno-sign-cloud-config.exe") AndAlso Not sCmd.Contains("autoupdate.exe") Then
-                    Process.GetProcessById(iPid).Kill()
-                    iCount += 1
-                End If
-            Catch ex As Exception
-            End Try
+    ''' <summary>
+    ''' Waits up to 10 s for copies of the program that a job started from the given folder (not autoupdate),
+    ''' ends them and returns how many there were.
+    ''' </summary>
+    Function EndStartedCopies(ByVal sFolder As String) As Integer
+        For i = 1 To 50
+            Threading.Thread.Sleep(200)
+            Dim iCount As Integer = 0
+            For Each sProc In Directory.GetDirectories("/proc")
+                Dim iPid As Integer
+                If Not Integer.TryParse(Path.GetFileName(sProc), iPid) OrElse iPid = Process.GetCurrentProcess().Id Then Continue For
+                Try
+                    Dim sCmd = File.ReadAllText(Path.Combine(sProc, "cmdline"))
+                    If sCmd.Contains(sFolder) AndAlso sCmd.Contains("galveno-sign-cloud-config.exe") AndAlso Not sCmd.Contains("autoupdate.exe") Then
+                        Process.GetProcessById(iPid).Kill()
+                        iCount += 1
+                    End If
+                Catch ex As Exception
+                End Try
+            Next
+            If iCount > 0 Then Return iCount
         Next
-        Return iCount
+        Return 0
     End Function
 
     ''' <summary>Creates MainForm, shows it (Load runs InitMe) and lets it paint.</summary>
