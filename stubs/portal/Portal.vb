@@ -100,6 +100,8 @@ Public Module Portal
 
     Async Function SendAsync(ctx As HttpContext, status As Integer, type As String, bytes As Byte()) As Task
         ctx.Response.StatusCode = status
+        ' One request a connection: Mono's client now and then hung for its whole timeout on a reused one.
+        ctx.Response.Headers.Connection = "close"
         ctx.Response.ContentType = type
         ctx.Response.ContentLength = bytes.Length
         If Not HttpMethods.IsHead(ctx.Request.Method) Then Await ctx.Response.Body.WriteAsync(bytes)
