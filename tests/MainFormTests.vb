@@ -71,21 +71,24 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Sub CopyFolderLeavesOutDoubleUnderscoreFoldersAndTheProgramsFiles()
+    Sub DeployMaximumCopiesTheInstallFolderButDoubleUnderscoreFoldersAndTheProgramsFiles()
         Dim sInstall = NewInstallFolder()
-        Dim sTarget = Path.Combine(Path.GetTempPath(), "cisign-target-" & Guid.NewGuid().ToString("N"))
+        Dim sTarget = Path.Combine(Path.GetDirectoryName(sInstall), "netlogon")
         Directory.CreateDirectory(sTarget)
-        For Each sName In {"CI-Sign.exe", "CI-Sign.xml", "galveno-sign-cloud-config.exe", "Version7.txt", "Thumbs.db"}
+        For Each sName In {"CI-Sign.exe", "rules.xml", "galveno-sign-cloud-config.exe", "Version7.txt", "Thumbs.db"}
             File.WriteAllText(Path.Combine(sInstall, sName), sName)
         Next
         Directory.CreateDirectory(Path.Combine(sInstall, "de"))
         File.WriteAllText(Path.Combine(sInstall, "de", "CI-Sign.resources.dll"), "de")
         Directory.CreateDirectory(Path.Combine(sInstall, "__check-tmp"))
         File.WriteAllText(Path.Combine(sInstall, "__check-tmp", "replacements2018.xml"), "x")
-        Using f As New MainForm
-            f.CopyFolder(sInstall, sTarget, "__", True)
+        Using f = ShowMainForm()
+            f.pnlDeploy.Visible = True
+            f.tbPath.Text = sTarget
+            f.cbDeployMax.Checked = True
+            Assert.Empty(AnswerMessageBoxes(Sub() f.bnDeploy.PerformClick(), DialogResult.OK))
         End Using
-        Assert.Equal({"CI-Sign.exe", "CI-Sign.xml"}, Directory.GetFiles(sTarget).Select(Function(s) Path.GetFileName(s)).OrderBy(Function(s) s, StringComparer.Ordinal))
+        Assert.Equal({"CI-Sign.exe", "rules.xml"}, Directory.GetFiles(sTarget).Select(Function(s) Path.GetFileName(s)).OrderBy(Function(s) s, StringComparer.Ordinal))
         Assert.Equal("de", File.ReadAllText(Path.Combine(sTarget, "de", "CI-Sign.resources.dll")))
         Assert.False(Directory.Exists(Path.Combine(sTarget, "__check-tmp")))
     End Sub
