@@ -14,7 +14,7 @@ Module CISignMain
         Dim isConfig As Boolean = False
         For Each a As String In args
             Dim t As String = a.Trim().ToLowerInvariant()
-            If t = "/config" OrElse t = "-config" Then isConfig = True
+            If t = "/config" Then isConfig = True
         Next
         If Not isConfig Then Return 0
 

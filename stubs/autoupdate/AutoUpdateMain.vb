@@ -1,6 +1,6 @@
 ' Plain stand-in for the vendor's autoupdate.exe (not the vendor's program).
 ' Usage: autoupdate.exe "<update folder>" "<install folder>" ["<program to start>"]
-' Copies every file of the update folder (subfolders included) into the install folder,
+' Copies every file of the update folder into the install folder,
 ' overwriting; the program that started it may still be exiting, so each file is retried
 ' for a while. Then starts the program (under Mono a managed .exe is run with mono).
 ' The program joins paths with "\", so on a platform whose separator is not "\" every "\"
@@ -61,16 +61,11 @@ Module AutoUpdateMain
         Return s
     End Function
 
-    ''' <summary>Copies all files of source (recursively) into target; returns the number of files that could not be copied.</summary>
+    ''' <summary>Copies the files of source into target; returns the number of files that could not be copied.</summary>
     Private Function CopyFolder(source As String, target As String) As Integer
         Dim failed As Integer = 0
         For Each f As String In Directory.GetFiles(source)
             If Not CopyWithRetry(f, Path.Combine(target, Path.GetFileName(f))) Then failed += 1
-        Next
-        For Each d As String In Directory.GetDirectories(source)
-            Dim subTarget As String = Path.Combine(target, Path.GetFileName(d))
-            Directory.CreateDirectory(subTarget)
-            failed += CopyFolder(d, subTarget)
         Next
         Return failed
     End Function

@@ -3,7 +3,7 @@
 '    (https://portal.example and https://testportal.example), answering from data.xml and a store folder;
 '  - the download server, GET /base/** (https://downloads.example, https://downloads.vendor.example),
 '    serving files from a download folder. The host name is ignored.
-' Options (each also from the environment as PORTAL_<NAME>): --downloads DIR --data FILE --store DIR
+' Options: --downloads DIR --data FILE --store DIR
 '   --cert PEM --key PEM [--port 443]. "portal --file-version EXE" prints the file's FileVersion and exits.
 Option Strict On
 Imports System.IO
@@ -40,11 +40,7 @@ Public Module Portal
         For i As Integer = 0 To args.Length - 2 Step 2
             opts(args(i).TrimStart("-"c)) = args(i + 1)
         Next
-        Dim Opt = Function(name As String, def As String) As String
-                      If opts.ContainsKey(name) Then Return opts(name)
-                      Dim env = Environment.GetEnvironmentVariable("PORTAL_" & name.ToUpperInvariant().Replace("-", "_"))
-                      Return If(String.IsNullOrEmpty(env), def, env)
-                  End Function
+        Dim Opt = Function(name As String, def As String) If(opts.ContainsKey(name), opts(name), def)
         If opts.ContainsKey("file-version") Then
             System.Console.Write(FileVersionInfo.GetVersionInfo(opts("file-version")).FileVersion)
             Return 0
