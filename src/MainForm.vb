@@ -496,10 +496,10 @@ Public Class MainForm
     End Sub
 
     Private Sub lblstartup_Click(sender As Object, e As EventArgs) Handles lblstartup.Click
-        Call Shell(Me.lblstartup.Text.Replace("Start: ", ""), AppWinStyle.NormalFocus)
+        System.Diagnostics.Process.Start(Me.lblstartup.Text.Replace("Start: ", ""))
     End Sub
     Private Sub lblPath_Click(sender As Object, e As EventArgs) Handles lblPath.Click
-        Call Shell(Me.lblPath.Text, AppWinStyle.NormalFocus)
+        System.Diagnostics.Process.Start(Me.lblPath.Text)
     End Sub
 
     Private Sub bnDeleteExist_Click(sender As Object, e As EventArgs) Handles bnDeleteExist.Click
