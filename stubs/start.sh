@@ -5,7 +5,7 @@
 #   - certificate for portal.example, testportal.example, downloads.example, downloads.vendor.example,
 #     localhost in stubs/.run/, trusted system-wide and by Mono (update-ca-certificates)
 #   - /etc/hosts line for those names
-#   - builds src/, stubs/CI-Sign, stubs/autoupdate (when present) and stubs/portal
+#   - builds src/, stubs/CI-Sign, stubs/autoupdate and stubs/portal
 #   - download tree stubs/.run/downloads/base/{ci-sign,galveno-sign}/ from the build outputs
 #   - uploads land in stubs/.run/store/<customer id>/{files,user}/; log in stubs/.run/portal.log
 set -euo pipefail
@@ -53,23 +53,15 @@ fileversion() { dotnet "$PORTAL_DLL" --file-version "$1"; }
 
 # --- download tree: version files hold the exact FileVersion, no newline
 publish() {   # publish EXE: copies EXE and EXE.config into base/galveno-sign/
-    cp -f "$1" "$DL/galveno-sign/"
-    if [ -f "$1.config" ]; then cp -f "$1.config" "$DL/galveno-sign/"; else echo "start.sh: no $1.config" >&2; fi
+    cp -f "$1" "$1.config" "$DL/galveno-sign/"
 }
 printf '%s' "$(fileversion "$PROGRAM")" > "$DL/ci-sign/Version-galveno-sign-cloud-config.txt"
 publish "$PROGRAM"
-for proj in "$STUBS/CI-Sign/CI-Sign.vbproj" "$STUBS/autoupdate/autoupdate.vbproj"; do
-    if [ -f "$proj" ]; then
-        build "$proj"
-        exe=$(target "$proj")
-        publish "$exe"
-        if [ "$(basename "$exe")" = CI-Sign.exe ]; then
-            printf '%s' "$(fileversion "$exe")" > "$DL/galveno-sign/Version7.txt"
-        fi
-    else
-        echo "start.sh: $proj not there, not built" >&2
-    fi
+for proj in "$STUBS/CI-Sign" "$STUBS/autoupdate"; do
+    build "$proj"
+    publish "$(target "$proj")"
 done
+printf '%s' "$(fileversion "$DL/galveno-sign/CI-Sign.exe")" > "$DL/galveno-sign/Version7.txt"
 
 # --- (re)start the server: stop the previous stand-in (from the pid file, or the portal.dll
 # that holds 127.0.0.1:443 if the run folder was removed meanwhile)

@@ -222,9 +222,9 @@ Public Module Portal
                 Return Str(cust IsNot Nothing, If(cust Is Nothing, "Unknown domain.", ""), cust?.@id)
             Case "GetServiceState", "GetServiceStateAndLicences", "GetServiceStateAndLicences_2019"
                 Dim name = DirectCast(t.GetField("ssService").GetValue(req), ServiceStates).ToString()
-                Dim svc = If(ok, cust.<service>.FirstOrDefault(Function(x) x.@name = name), Nothing)
-                If ok AndAlso svc Is Nothing Then Return Str(False, $"{name}: not booked.", Nothing)
                 If Not ok Then Return Str(False, why, Nothing)
+                Dim svc = cust.<service>.FirstOrDefault(Function(x) x.@name = name)
+                If svc Is Nothing Then Return Str(False, $"{name}: not booked.", Nothing)
                 Select Case op
                     Case "GetServiceState" : Return Str(True, "", svc.@state)
                     Case "GetServiceStateAndLicences" : Return Str(True, "", $"{svc.@state};{svc.@licences}")
