@@ -330,6 +330,7 @@ Public Class WebRequestPage
             End If
             RES = GetService().UploadFile(WebCode, CustomerID, Password, sDocument, sFile)
         Catch ex As Exception
+            Log.Debug("ERROR Uploadfile [" + sDocument + "]:" + ex.ToString(), EventLogEntryType.Error)
             Return False
         End Try
         Return RES
@@ -347,6 +348,7 @@ Public Class WebRequestPage
             End If
             RES = GetService().UploadAnyFile(WebCode, CustomerID, Password, sPath, sLocation, sPathRelative, sDocument, sFile)
         Catch ex As Exception
+            Log.Debug("ERROR UploadAnyfile [" + sDocument + "]:" + ex.ToString(), EventLogEntryType.Error)
             Return False
         End Try
         Return RES
