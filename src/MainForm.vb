@@ -9,6 +9,7 @@ Public Class MainForm
 
     Private gesamt As Integer
     Private gesendet As Integer
+    Private DownloadError As Exception
 
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.lblstartup.Text = "Start: " & Application.StartupPath
@@ -37,8 +38,8 @@ Public Class MainForm
                 Dim CheckPath As String = IO.Path.Combine(PathForOpen, "__check-tmp")
                 'Webpage Abfragerechte
                 StartModul.EnsureDirectoryExist(CheckPath)
-                Dim CryptWebCode As String = PassWordEnCrypt(mySettings.INI_WebCode)
-                Dim CryptCustomerID As String = PassWordEnCrypt(mySettings.INI_CustomerID)
+                Dim CryptWebCode As String = PassWordEnCrypt(mySettings?.INI_WebCode)
+                Dim CryptCustomerID As String = PassWordEnCrypt(mySettings?.INI_CustomerID)
                 Dim myWebrequest As New WebRequestPage(CryptWebCode, CryptCustomerID)
                 'Abfrage Replacements-Liste
                 Dim FileName As String = "replacements2018.xml"
@@ -70,7 +71,7 @@ Public Class MainForm
                 Else
                     lblHeaderDeploy.BackColor = lblHeaderEdit.BackColor
                 End If
-                If mySettings.INI_IsCIPVerified Then
+                If mySettings?.INI_IsCIPVerified Then
                     pnlNew.Visible = False
                     pnlEdit.Visible = True
                 End If
@@ -204,6 +205,10 @@ Public Class MainForm
         gesamt = CType(e.TotalBytesToReceive, Integer)
         lblstatus.Text = gesendet & " von " & gesamt & " empfangen."
         ProgressBar1.Value = e.ProgressPercentage
+    End Sub
+
+    Private Sub WebClient1_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles WebClient1.DownloadFileCompleted
+        If DownloadError Is Nothing Then DownloadError = e.Error
     End Sub
 
     Private Sub bnLocalDeploy_Click(sender As Object, e As EventArgs) Handles bnLocalDeploy.Click
@@ -364,6 +369,7 @@ Public Class MainForm
     Private Function StartUpdate() As Boolean
         Try
             lblBtmInfo.Text = String.Empty
+            DownloadError = Nothing
             pnlState.Visible = True
             Application.DoEvents()
             If System.IO.File.Exists(IO.Path.Combine(PathForOpen, "autoupdate.exe")) Then
@@ -415,6 +421,8 @@ Public Class MainForm
             Do
                 Application.DoEvents()
             Loop While WebClient1.IsBusy
+            Application.DoEvents()
+            If DownloadError IsNot Nothing Then Throw DownloadError
             pnlState.Visible = False
         Catch ex As Exception
             lblBtmInfo.Text = ex.Message

@@ -92,6 +92,15 @@ Public Class ConfigurationTests
         Dim sInstall = NewInstallFolder()
         Dim sServed = Path.Combine(DownloadFolder(), "galveno-sign", "galveno-sign-cloud-config.exe")
         File.WriteAllText(Path.Combine(sInstall, "galveno-sign-cloud-config.exe"), "old program")
+        File.Move(sServed & ".config", sServed & ".away")
+        Try
+            Using fFailed = ShowMainForm("9.9.9.9")
+                fFailed.bnStartUpdate.PerformClick()
+                Assert.Contains("404", fFailed.lblBtmInfo.Text)
+            End Using
+        Finally
+            File.Move(sServed & ".away", sServed & ".config")
+        End Try
         Dim f = ShowMainForm("9.9.9.9")
         f.bnStartUpdate.PerformClick()
         Assert.True(f.IsDisposed)

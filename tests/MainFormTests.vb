@@ -1,12 +1,17 @@
 Public Class MainFormTests
     <Fact>
     Sub NoLocalConfigurationShowsTheNewPanel()
-        NewInstallFolder()
+        Dim sInstall = NewInstallFolder()
         Using f = ShowMainForm()
             Assert.True(f.pnlNew.Visible)
             Assert.False(f.pnlEdit.Visible)
             Assert.False(f.pnlDeploy.Visible)
             Assert.False(f.pnlUpdate.Visible)
+        End Using
+        File.WriteAllText(Path.Combine(sInstall, "CI-Sign.xml"), "<clsCISignSettings><INI_Version>")
+        Using f = ShowMainForm()
+            Assert.True(f.pnlNew.Visible)
+            Assert.Equal("---", f.lblLocalVer.Text)
         End Using
     End Sub
 
