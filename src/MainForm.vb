@@ -492,7 +492,7 @@ Public Class MainForm
         End Select
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles tbPath.TextChanged
+    Private Sub tbPath_TextChanged(sender As Object, e As EventArgs) Handles tbPath.TextChanged
         CheckDeployButtonState()
     End Sub
 

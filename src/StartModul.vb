@@ -91,9 +91,9 @@ Module StartModul
 			mySplash.Close()
 
 			If bIsNewVersion Then
-				Dim myAbs As New MainForm
-				myAbs.NewVersionInfo = sNewVersion
-				myAbs.ShowDialog()
+				Dim myUpdateForm As New MainForm
+				myUpdateForm.NewVersionInfo = sNewVersion
+				myUpdateForm.ShowDialog()
 				Exit Sub
 			End If
 

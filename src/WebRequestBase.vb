@@ -7,13 +7,13 @@ Public MustInherit Class WebRequestBase(Of SoapClass As Class, SoapClientClass A
 
     Protected sOK As String = "ok"
     Protected sError As String = "error"
-    Private _localEdpoint As String = "https://localhost:44381/"
-    Private _mainEndpont As String = "https://portal.example/"
+    Private _localEndpoint As String = "https://localhost:44381/"
+    Private _mainEndpoint As String = "https://portal.example/"
 
     Protected ReadOnly Property Endpoint() As String
         Get
-            If isConnectTestSystem = True Then _mainEndpont = "https://testportal.example/"
-            Return (IIf(isLocal = True, _localEdpoint, _mainEndpont)).ToString + ServiceAddress
+            If isConnectTestSystem = True Then _mainEndpoint = "https://testportal.example/"
+            Return (IIf(isLocal = True, _localEndpoint, _mainEndpoint)).ToString + ServiceAddress
         End Get
     End Property
     Public Function GetService() As SoapClientClass
