@@ -14,11 +14,9 @@ Public Class Log
             Exit Sub
         End If
         WriteToEventLog(msg, EventLogEntryType.Information)
-        Exit Sub
     End Sub
 
     Public Shared Sub [Error](ByVal msg As String)
         modEventLog.WriteToEventLogError(msg)
-        Exit Sub
     End Sub
 End Class

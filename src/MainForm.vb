@@ -320,10 +320,10 @@ Public Class MainForm
                     End Try
                 End If
                 Try
-                    System.IO.File.Copy(sFiles(i).ToString, NewPath & "\" & IO.Path.GetFileName(sFiles(i)))
+                    System.IO.File.Copy(sFiles(i), NewPath & "\" & IO.Path.GetFileName(sFiles(i)))
                 Catch ex As Exception
                     System.IO.File.SetAttributes(NewPath & "\" & IO.Path.GetFileName(sFiles(i)), IO.FileAttributes.Normal)
-                    System.IO.File.Copy(sFiles(i).ToString, NewPath & "\" & IO.Path.GetFileName(sFiles(i)))
+                    System.IO.File.Copy(sFiles(i), NewPath & "\" & IO.Path.GetFileName(sFiles(i)))
                 End Try
             End If
         Next

@@ -11,9 +11,6 @@ Module StartModul
 
 	Private WithEvents WebClient1 As New Net.WebClient
 
-	Const Tls12 As Net.SecurityProtocolType = Net.SecurityProtocolType.Tls12
-	Const _Tls12 As Security.Authentication.SslProtocols = Security.Authentication.SslProtocols.Tls12
-
 	<STAThread()>
 	Sub Main()
 		Application.EnableVisualStyles()

@@ -92,9 +92,8 @@ Module modBase
             Return Password
 
         Catch ex As Exception
-            Dim Pass As String = String.Empty
             WriteToEventLog("ERROR PassWordEnCryptOLD - Save CI-Sign Configuration in New Version!" + ex.ToString(), EventLogEntryType.Error)
-            Return Pass
+            Return String.Empty
         End Try
 
     End Function
